@@ -618,7 +618,7 @@ Partial Public Class Hauptfenster
                                 If Versuch = 255 Then Geschäft = 0
                             End If
                             If Geschäft <> 0 Then
-                                Abdeckung(Geschäft).Image = Image.FromFile(My.Application.Info.DirectoryPath & "\abdeckung\" & "ftag" & Geschäft & ".emf")
+                                Abdeckung(Geschäft).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/abdeckung/" & "ftag" & Geschäft & ".emf")
                                 Abdeckung(Geschäft).Visible = True
                                 ' The shop becomes a holiday field (Status 2) under its cover
                                 ' image. Landing there now pays the 200 € bonus instead of rent.
@@ -652,7 +652,7 @@ Partial Public Class Hauptfenster
                                 If Versuch = 255 Then Geschäft = 0
                             End If
                             If Geschäft <> 0 Then
-                                Abdeckung(Geschäft).Image = Image.FromFile(My.Application.Info.DirectoryPath & "\abdeckung\" & "efeld" & Geschäft & ".emf")
+                                Abdeckung(Geschäft).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/abdeckung/" & "efeld" & Geschäft & ".emf")
                                 Abdeckung(Geschäft).Visible = True
                                 ' The shop becomes an event field (Status 1), so landing there now
                                 ' draws a card.

@@ -215,7 +215,7 @@ Partial Public Class Hauptfenster
         Dim z As Single
         Gewürfelt = Zufallszahl(1, 6)
         WurfSchritt = WurfSchritt + 10
-        PictureBox1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\würfel\" & Gewürfelt & ".jpg")
+        PictureBox1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/würfel/" & Gewürfelt & ".jpg")
         z = WurfRichtung / 180 * PI
         PictureBox1.Left = WurfSchritt * Cos(z) - PictureBox1.Width / 2 + 367
         PictureBox1.Top = WurfSchritt * Sin(z) - PictureBox1.Height / 2 + 367
