@@ -1,0 +1,3 @@
+Public Class GeschäftWahl
+    ' Label1 stellt die Frage, ListBox1 hält die Geschäfte "#n - Name", die der Aufrufer einträgt.
+End Class
