@@ -220,11 +220,11 @@ Partial Public Class Hauptfenster
                     SpielerDaten(Reihe).Gutschein += 1
                     SpielerDaten(SpielerNr).Gutschein -= 1
                     SpielerDaten(Reihe).Geld -= Geld1
-                    Billianz(Reihe * 3).Sonst += Geld1
+                    Billianz(Reihe * 3).Sonst -= Geld1
                     Diagramm(Reihe * 13).MAusgaben += Geld1
                     Diagramm(Reihe * 13).JAusgaben += Geld1
                     SpielerDaten(SpielerNr).Geld += Geld1
-                    Billianz(SpielerNr * 3).Sonst -= Geld1
+                    Billianz(SpielerNr * 3).Sonst += Geld1
                     Diagramm(SpielerNr * 13).MEinkommen += Geld1
                     Diagramm(SpielerNr * 13).JEinkommen += Geld1
                 Else
@@ -410,11 +410,11 @@ Partial Public Class Hauptfenster
                     SpielerDaten(Reihe).Gutschein -= 1
                     SpielerDaten(SpielerNr).Gutschein += 1
                     SpielerDaten(Reihe).Geld += Geld2
-                    Billianz(Reihe * 3).Sonst -= Geld2
+                    Billianz(Reihe * 3).Sonst += Geld2
                     Diagramm(Reihe * 13).MEinkommen += Geld2
                     Diagramm(Reihe * 13).JEinkommen += Geld2
                     SpielerDaten(SpielerNr).Geld -= Geld2
-                    Billianz(SpielerNr * 3).Sonst += Geld2
+                    Billianz(SpielerNr * 3).Sonst -= Geld2
                     Diagramm(SpielerNr * 13).MAusgaben += Geld2
                     Diagramm(SpielerNr * 13).JAusgaben += Geld2
                 Else
