@@ -42,17 +42,16 @@ Partial Public Class Hauptfenster
         ' GKauf is 0 when nothing was chosen or found, and any other number counts as True.
         If GKauf Then
             Besitz(GKauf).Besitzer = 0
-            ' The price comes from the player's Feld, not from the shop number; with Feld 12 the
-            ' player gets 12 * 50 = 600.
-            SpielerDaten(Reihe).Geld = SpielerDaten(Reihe).Geld + SpielerDaten(Reihe).Feld * 50
+            ' The bank pays half the shop's value, its number times 50; shop 12 brings 600.
+            SpielerDaten(Reihe).Geld = SpielerDaten(Reihe).Geld + GKauf * 50
             ' Reihe * 3 is the last of the player's three report slots, (Reihe - 1) * 3 + 1 to
             ' Reihe * 3. GKauf is shown negated in the report, so subtracting here makes a sale
             ' appear as a positive amount.
-            Billianz(Reihe * 3).GKauf -= SpielerDaten(Reihe).Feld * 50
+            Billianz(Reihe * 3).GKauf -= GKauf * 50
             ' Reihe * 13 is the last of the player's 13 chart slots, the same slot that
             ' Button4_Click fills with the current total value.
-            Diagramm(Reihe * 13).MEinkommen += SpielerDaten(Reihe).Feld * 50
-            Diagramm(Reihe * 13).JEinkommen += SpielerDaten(Reihe).Feld * 50
+            Diagramm(Reihe * 13).MEinkommen += GKauf * 50
+            Diagramm(Reihe * 13).JEinkommen += GKauf * 50
         End If
         SpielerdatenAnzeigen()
     End Sub
