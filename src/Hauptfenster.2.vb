@@ -699,7 +699,7 @@ Partial Public Class Hauptfenster
                 ' Datum is built from the first three characters of the date string, as the
                 ' current culture formats it, plus Kalfunk's month name. It is compared with the
                 ' start of GDatum.
-                If Mid(SpielerDaten(Reihe).GDatum, 1, 6) = Datum Then  ' zeigt auf Geburtstag der Figur
+                If Mid(SpielerDaten(Reihe).GDatum, 1, Len(Datum)) = Datum Then  ' zeigt auf Geburtstag der Figur
                     If Reihe <= Spieler Then MsgBox("Herzlichen Glückwunsch! Sie haben Geburtstag und erhalten von jedem Mitspieler 500 €.", MsgBoxStyle.OkCancel, Datum)
                     For w = 1 To (Spieler + Gegner)
                         ' Each active other player pays 500 €. Example: three others bring 1500 €.
