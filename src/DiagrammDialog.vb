@@ -62,10 +62,12 @@ Public Class DiagrammDialog
             g.DrawString(Text, Font, Brushes.Black, X(i) - 12, Oben + Höhe + 8)
         Next
         For r As Integer = 0 To 2
-            For i As Integer = 1 To 12
-                g.DrawLine(New Pen(Farben(r), 2), X(i), Y(Reihen(r)(Start + i)), X(i + 1), Y(Reihen(r)(Start + i + 1)))
-            Next
-            g.DrawString(Namen(r), Font, New SolidBrush(Farben(r)), Links + 110 * r, 6)
+            Using Stift As New Pen(Farben(r), 2), Pinsel As New SolidBrush(Farben(r))
+                For i As Integer = 1 To 12
+                    g.DrawLine(Stift, X(i), Y(Reihen(r)(Start + i)), X(i + 1), Y(Reihen(r)(Start + i + 1)))
+                Next
+                g.DrawString(Namen(r), Font, Pinsel, Links + 110 * r, 6)
+            End Using
         Next
     End Sub
 
