@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>Die Dialoge des Spiels, für einen menschlichen Sitz vom Test beantwortet.</summary>
 Partial Class Hauptfenster
 

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>Das Hauptfenster, wie das Programm es zusammenfügt: Züge, Felder, Monate, Spielende.</summary>
 Partial Class Hauptfenster
 
