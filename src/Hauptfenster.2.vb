@@ -89,12 +89,15 @@ Partial Public Class Hauptfenster
                                 Statistik(0).GBesucher += 1
                                 Statistik(0).SBesucher += 1
                                 Select Case Module1.ZahlArt(SpielerDaten(Reihe).Feld)
+                                    Case 1 ' Fixe Einnahmen -> Feld * 20, mit Monopol vervielfacht
+                                        If MonopolBildung(SpielerDaten(Reihe).Feld) Then
+                                            EPreis *= Module1.MonopolFaktor(SpielerDaten(Reihe).Feld)
+                                        End If
                                     Case 2 ' Roll&Rent -> Einnahmen multiplizieren 1-6x
                                         ' For ZahlArt 2, EPreis still holds the base set above,
                                         ' Feld * 20 / 3.5 * Zuschlag, and is multiplied here by
                                         ' the die roll. Example: field 7 with Zuschlag 1 gives a
-                                        ' base of 40, and a roll of 4 makes 160 €. For ZahlArt 1
-                                        ' the base Feld * 20 set above is the rent.
+                                        ' base of 40, and a roll of 4 makes 160 €.
                                         EPreis *= Gewürfelt
                                         If MonopolBildung(SpielerDaten(Reihe).Feld) Then
                                             EPreis *= Module1.MonopolFaktor(SpielerDaten(Reihe).Feld)

@@ -52,6 +52,11 @@ Partial Class Hauptfenster
         h.Landen(1, 10)
         Gleich("Gutschein einlösen", Frage, "Knopf")
         Prüfe(h.SpielerDaten(1).Geld = 4480 And h.SpielerDaten(1).Gutschein = 0, "Gutschein statt Miete")
+        ' Mit der ganzen Farbgruppe (9 und 10) verdoppelt sich auch die feste Miete.
+        h.Besitz(9).Besitzer = 2
+        Antworte("GeschäftDialog", DialogResult.OK)
+        h.Landen(1, 10)
+        Gleich(4480 - 400, h.SpielerDaten(1).Geld, "feste Miete mit Monopol")
     End Sub
 
     Shared Sub TestVerkehrsmiete()
