@@ -112,8 +112,8 @@ Partial Public Class Hauptfenster
         Ticker(1) = TextUmsetzung("Highscore", 12)
         ini.Pfad = My.Application.Info.DirectoryPath & "\data\SaveGame.ini"
         Dim HighMax As Integer = Val(ini.WertLesen("Highscore", "Max", "", 1024))
-        ' Monatswechsel calls this only once exactly one player is left, so a single entry gets
-        ' written.
+        ' Monatswechsel calls this once at most one player is left, so at most a single entry
+        ' gets written.
         For N = 1 To Spieler + Gegner
             If Not SpielerDaten(N).Ausgeschieden Then 'Nur Leute, die nicht bereits ausgeschieden sind
                 ' On an empty table the missing Max reads as 0. The inner loop then does not run
@@ -275,7 +275,7 @@ Partial Public Class Hauptfenster
         For N = 1 To Spieler + Gegner
             If Not SpielerDaten(N).Ausgeschieden Then RestSpieler = RestSpieler + 1
         Next
-        If RestSpieler = 1 Then
+        If RestSpieler <= 1 Then
             Auswertung()
         Else
             ' Neuen Monat ausrechnen und eintragen

@@ -157,6 +157,13 @@ Partial Class Hauptfenster
         Gleich("3", ini.WertLesen("HighScore", "Max", "", 1024), "Einträge")
         Gleich("", ini.WertLesen("Spiel1", "Datum", "", 1024), "Spielstand gelöscht")
         Prüfe(h.IsDisposed And Startfenster.Visible, "zurück zum Startfenster")
+        ' Scheiden die letzten beiden im selben Monat aus, endet das Spiel ebenso.
+        h = Spiel(2, 0)
+        h.SpielerDaten(1).Geld = -5000 : h.SpielerDaten(2).Geld = -5000
+        h.SpielerDaten(1).Warnung = True : h.SpielerDaten(2).Warnung = True
+        Antworte("HighScoreDialog", DialogResult.OK)
+        Monatsende()
+        Prüfe(h.IsDisposed And Unbeantwortet() = 0, "keiner übrig: Spielende")
     End Sub
 
     Shared Sub TestWürfeln()
