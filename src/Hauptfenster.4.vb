@@ -300,10 +300,10 @@ Partial Public Class Hauptfenster
                     Do
                         Grundstück2 = Zufallszahl(1, 31)
                     Loop Until Besitz(Grundstück2).Besitzer = SpielerNr
-                    Geld1 = Grundstück1 * (100 + Inflation)
-                    Geld2 = Grundstück2 * (100 + Inflation)
                     If MonopolProzent(Grundstück1, Reihe) >= 66 Then Exit Sub
                 End If
+                Geld1 = Grundstück1 * (100 + Inflation)
+                Geld2 = Grundstück2 * (100 + Inflation)
                 If SpielerNr <= Spieler Then
                     Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: " & Geschäftsname(Grundstück2) & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
@@ -348,12 +348,12 @@ Partial Public Class Hauptfenster
                     Do
                         Grundstück1 = Zufallszahl(1, 31)
                     Loop Until Besitz(Grundstück1).Besitzer = Reihe
-                    Geld1 = Grundstück1 * (100 + Inflation)
-                    ' The voucher is valued at 9.6 × (100 + Inflation). At Inflation 0, shops 10
-                    ' and up (1000 ≥ 960) pass without the group boost.
-                    Geld2 = 9.6 * (100 + Inflation)
                     If MonopolProzent(Grundstück1, Reihe) >= 66 Then Exit Sub
                 End If
+                Geld1 = Grundstück1 * (100 + Inflation)
+                ' The voucher is valued at 9.6 × (100 + Inflation). At Inflation 0, shops 10
+                ' and up (1000 ≥ 960) pass without the group boost.
+                Geld2 = 9.6 * (100 + Inflation)
                 If SpielerNr <= Spieler Then
                     Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: Einkaufsgutschein" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else

@@ -143,6 +143,23 @@ Partial Class Hauptfenster
                                  End Sub)
         h.Button2.PerformClick()
         Prüfe(h.SpielerDaten(1).Gutschein = 1 And h.Billianz(3).Sonst = -1000 And h.Billianz(6).Sonst = 1000, "Gutschein gekauft")
+        ' Der Computer wägt auch ein Angebot des Menschen nach dem Wert der Geschäfte ab.
+        h.Besitz(1).Besitzer = 1 : h.Besitz(20).Besitzer = 2 : h.SpielerDaten(2).Gutschein = 1
+        Dim Biete = Sub(Angebot As RadioButton, Wunsch As RadioButton)
+                        Antworte("HandelDialog", Sub(f)
+                                                     Angebot.Checked = True
+                                                     Wähle(HandelDialog.ListBox1, "#1 ")
+                                                     Wunsch.Checked = True
+                                                     Wähle(HandelDialog.ListBox2, "#20 ")
+                                                     HandelDialog.NumericUpDown2.Value = 1000
+                                                     f.DialogResult = DialogResult.OK
+                                                 End Sub)
+                        h.Button2.PerformClick()
+                    End Sub
+        Biete(HandelDialog.RadioButton2, HandelDialog.RadioButton5)
+        Prüfe(h.Besitz(20).Besitzer = 2 And Gezeigt.Last().EndsWith("maximal 102 € abgeben."), "Kiosk gegen Elektromarkt abgelehnt")
+        Biete(HandelDialog.RadioButton2, HandelDialog.RadioButton4)
+        Prüfe(h.SpielerDaten(2).Gutschein = 1 And h.Besitz(1).Besitzer = 1, "Kiosk gegen Gutschein abgelehnt")
     End Sub
 
     Shared Sub TestVerkaufen()
