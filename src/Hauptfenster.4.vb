@@ -398,8 +398,8 @@ Partial Public Class Hauptfenster
                     Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: Einkaufsgutschein" & vbCrLf & "Möchte: " & Geld2 & " €" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     ' A computer buyer pays at most 1860 € for a voucher, regardless of Inflation,
-                    ' unless its cash is negative.
-                    If Geld2 <= 1860 Or SpielerDaten(SpielerNr).Geld < 0 Then
+                    ' and only with the cash for it.
+                    If Geld2 <= 1860 And SpielerDaten(SpielerNr).Geld >= Geld2 Then
                         Grund0 = vbYes
                     Else
                         Grund0 = vbNo

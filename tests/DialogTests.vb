@@ -160,6 +160,10 @@ Partial Class Hauptfenster
         Prüfe(h.Besitz(20).Besitzer = 2 And Gezeigt.Last().EndsWith("maximal 102 € abgeben."), "Kiosk gegen Elektromarkt abgelehnt")
         Biete(HandelDialog.RadioButton2, HandelDialog.RadioButton4)
         Prüfe(h.SpielerDaten(2).Gutschein = 1 And h.Besitz(1).Besitzer = 1, "Kiosk gegen Gutschein abgelehnt")
+        ' Ein Computer in den Schulden kauft keinen Gutschein, den er nicht bezahlen kann.
+        h.SpielerDaten(2).Geld = -100
+        Biete(HandelDialog.RadioButton3, HandelDialog.RadioButton6)
+        Prüfe(h.SpielerDaten(2).Geld = -100 And h.SpielerDaten(1).Gutschein = 1, "Gutschein an Schuldner abgelehnt")
     End Sub
 
     Shared Sub TestVerkaufen()
