@@ -621,6 +621,7 @@ Partial Public Class Hauptfenster
                                 If Versuch = 255 Then Geschäft = 0
                             End If
                             If Geschäft <> 0 Then
+                                Abdeckung(Geschäft).Image?.Dispose()
                                 Abdeckung(Geschäft).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/abdeckung/" & "ftag" & Geschäft & ".emf")
                                 Abdeckung(Geschäft).Visible = True
                                 ' The shop becomes a holiday field (Status 2) under its cover
@@ -655,6 +656,7 @@ Partial Public Class Hauptfenster
                                 If Versuch = 255 Then Geschäft = 0
                             End If
                             If Geschäft <> 0 Then
+                                Abdeckung(Geschäft).Image?.Dispose()
                                 Abdeckung(Geschäft).Image = Image.FromFile(My.Application.Info.DirectoryPath & "/abdeckung/" & "efeld" & Geschäft & ".emf")
                                 Abdeckung(Geschäft).Visible = True
                                 ' The shop becomes an event field (Status 1), so landing there now

@@ -89,6 +89,7 @@ Partial Public Class Hauptfenster
     Sub DatumEinstellen(Optional Geladen As Boolean = False)
         Dim Tage As Integer = TageImMonat(SpielDatum.Month, SpielDatum.Year)
         For i As Integer = 1 To 31
+            Abdeckung(i).Image?.Dispose()
             Abdeckung(i).Image = Nothing
             Abdeckung(i).Visible = i > Tage
             If Not Geladen Then Besitz(i).Status = 0

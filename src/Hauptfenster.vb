@@ -379,6 +379,7 @@ Partial Public Class Hauptfenster
         X = 367 + 272 * Cos(Winkel)
         Y = 367 + 272 * Sin(Winkel)
         e.Graphics.DrawLine(Stift5, 367, 367, X, Y)
+        Stift1.Dispose() : Stift2.Dispose() : Stift3.Dispose() : Stift4.Dispose() : Stift5.Dispose()
 
     End Sub
 
