@@ -666,7 +666,7 @@ Partial Public Class Hauptfenster
                     End Select
                 Case 2   ' Sonderfelder - Standort weitet sich auf den bezeichneten Zahlenwert aus
                     Dim x As Date = Format(SpielerDaten(Reihe).Feld, "0#") & Mid(SpielDatum, 3, 8)
-                    Dim Feiertag As String = Kalfunk.Feiertag(x.ToOADate + 965288, "", "")
+                    Dim Feiertag As String = Kalfunk.Feiertag(x.ToOADate + Kalfunk.Versatz, "", "")
                     If Feiertag <> "" Then
                         If Mid(Feiertag, 1, 1) = "#" Then  ' kein im Bundesland erkannter Feiertag -> "#" am Anfang entfernen
                             Feiertag = Mid(Feiertag, 2, Len(Feiertag))

@@ -96,7 +96,7 @@ Partial Public Class Hauptfenster
             If i > Tage Then Continue For
             Dim Tag As Date = DateSerial(SpielDatum.Year, SpielDatum.Month, i)
             If Not Geladen Then
-                If Tag.DayOfWeek = DayOfWeek.Sunday Or Feiertag(Tag.ToOADate + 965288, "", "") <> "" Then
+                If Tag.DayOfWeek = DayOfWeek.Sunday Or Feiertag(Tag.ToOADate + Versatz, "", "") <> "" Then
                     Besitz(i).Status = 2
                 ElseIf Tag.DayOfWeek = DayOfWeek.Saturday Then
                     Besitz(i).Status = 1

@@ -1,6 +1,6 @@
 Module Kalfunk
     ' Kalfunk zählt die Tage ab seinem eigenen Nullpunkt: Tag = OLE-Datum + 965288.
-    Private Const Versatz As Integer = 965288
+    Public Const Versatz As Integer = 965288
 
     Private ReadOnly Monatsnamen() As String = {"", "Januar", "Februar", "März", "April", "Mai", "Juni",
         "Juli", "August", "September", "Oktober", "November", "Dezember"}

@@ -28,12 +28,12 @@ Module RegelnTests
     End Sub
 
     Sub TestFeiertag()
-        Dim Tag = Function(d As Date) Feiertag(d.ToOADate + 965288, "", "")
+        Dim Tag = Function(d As Date) Feiertag(d.ToOADate + Versatz, "", "")
         Gleich("Neujahr", Tag(#1/1/2026#), "fest")
         Gleich("Karfreitag", Tag(#4/3/2026#), "nach Ostern")
         Gleich("Pfingstmontag", Tag(#5/25/2026#), "nach Ostern")
         Gleich("#Allerheiligen", Tag(#11/1/2026#), "nur einige Länder")
-        Gleich("Allerheiligen", Feiertag(#11/1/2026#.ToOADate + 965288, "BY", ""), "im Land")
+        Gleich("Allerheiligen", Feiertag(#11/1/2026#.ToOADate + Versatz, "BY", ""), "im Land")
         Gleich("#Buß- und Bettag", Tag(#11/18/2026#), "Mittwoch vor dem 23.")
         Gleich("", Tag(#3/10/2026#), "kein Feiertag")
         Gleich("", Tag(#10/3/1989#), "Einheit erst ab 1990")
