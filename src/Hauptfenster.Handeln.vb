@@ -13,16 +13,17 @@ Partial Public Class Hauptfenster
     ''' and a computer partner decides by the price and group rules below.
     ''' </summary>
     Sub Handeln()
-        Dim Geburtstag As Integer
-        Dim MieterErsatz As String
+        Dim Leerzeichen As Integer
+        Dim Geschäfte As String
+        Dim Begründung As String
         Dim Art1 As Integer
         Dim Art2 As Integer
         Dim Geld1 As Integer
         Dim Geld2 As Integer
-        Dim Grund0 As Integer
+        Dim Antwort As Integer
         Dim Grundstück1 As Integer
         Dim Grundstück2 As Integer
-        Dim Grund1 As Boolean
+        Dim Verfügbar As Boolean
         Dim Versuch As Integer
         Dim Wert As Integer
         Dim SpielerNr As Integer
@@ -34,15 +35,15 @@ Partial Public Class Hauptfenster
             ' active players other than Reihe are listed as partners.
             For I = 1 To Spieler + Gegner
                 HandelDialog.Geld(I) = SpielerDaten(I).Geld
-                MieterErsatz = ""
+                Geschäfte = ""
                 For II = 1 To 31
                     If Besitz(II).Besitzer = I Then
                         ' Each owned shop becomes one character. Shops 1 to 31 map to character
                         ' codes 35 to 65.
-                        MieterErsatz = MieterErsatz + Chr(II + 34)
+                        Geschäfte = Geschäfte + Chr(II + 34)
                     End If
                 Next
-                HandelDialog.Geschäft(I) = MieterErsatz
+                HandelDialog.Geschäft(I) = Geschäfte
                 ' The dialog only learns whether a player has any voucher, not how many.
                 If SpielerDaten(I).Gutschein <> 0 Then HandelDialog.Gutschein(I) = True Else HandelDialog.Gutschein(I) = False
                 If SpielerDaten(I).Ausgeschieden = False And I <> Reihe Then
@@ -60,9 +61,9 @@ Partial Public Class Hauptfenster
                 ' Items are expected as one leading character, then the shop number, then a space.
                 ' For "#12 …" the space is at 4, so Mid reads 2 characters, "12". With no space or
                 ' no selection, the shop number stays 0 and the branches below exit.
-                Geburtstag = InStr(CStr(HandelDialog.ListBox1.SelectedItem), " ")
-                If Geburtstag <> 0 Then
-                    Grundstück1 = Val(Mid(CStr(HandelDialog.ListBox1.SelectedItem), 2, Geburtstag - 2))
+                Leerzeichen = InStr(CStr(HandelDialog.ListBox1.SelectedItem), " ")
+                If Leerzeichen <> 0 Then
+                    Grundstück1 = Val(Mid(CStr(HandelDialog.ListBox1.SelectedItem), 2, Leerzeichen - 2))
                 End If
             End If
             If HandelDialog.RadioButton3.Checked = True Then
@@ -74,9 +75,9 @@ Partial Public Class Hauptfenster
             End If
             If HandelDialog.RadioButton5.Checked = True Then
                 Art2 = 2
-                Geburtstag = InStr(CStr(HandelDialog.ListBox2.SelectedItem), " ")
-                If Geburtstag <> 0 Then
-                    Grundstück2 = Val(Mid(CStr(HandelDialog.ListBox2.SelectedItem), 2, Geburtstag - 2))
+                Leerzeichen = InStr(CStr(HandelDialog.ListBox2.SelectedItem), " ")
+                If Leerzeichen <> 0 Then
+                    Grundstück2 = Val(Mid(CStr(HandelDialog.ListBox2.SelectedItem), 2, Leerzeichen - 2))
                 End If
             End If
             If HandelDialog.RadioButton4.Checked = True Then
@@ -91,7 +92,7 @@ Partial Public Class Hauptfenster
             Do
                 SpielerNr = Zufallszahl(1, Spieler + Gegner)
             Loop Until SpielerNr <> Reihe And SpielerDaten(SpielerNr).Ausgeschieden = False
-            Grund1 = False
+            Verfügbar = False
             Versuch = 0
             ' Art 1 = money, 2 = shop, 3 = voucher. Money counts as available only while cash is
             ' not negative, and a shop only if the player owns one.
@@ -100,33 +101,33 @@ Partial Public Class Hauptfenster
                 Versuch = Versuch + 1
                 Select Case Art1
                     Case 1
-                        If SpielerDaten(Reihe).Geld >= 0 Then Grund1 = True
+                        If SpielerDaten(Reihe).Geld >= 0 Then Verfügbar = True
                     Case 2
                         For I = 1 To 31
-                            If Besitz(I).Besitzer = Reihe Then Grund1 = True
+                            If Besitz(I).Besitzer = Reihe Then Verfügbar = True
                         Next
                     Case 3
-                        If SpielerDaten(Reihe).Gutschein <> 0 Then Grund1 = True
+                        If SpielerDaten(Reihe).Gutschein <> 0 Then Verfügbar = True
                 End Select
-            Loop Until Grund1 = True Or Versuch = 255
+            Loop Until Verfügbar = True Or Versuch = 255
             ' After 255 random picks without a usable kind, the computer makes no offer this turn.
             If Versuch = 255 Then Exit Sub
-            Grund1 = False
+            Verfügbar = False
             Versuch = 0
             Do
                 Art2 = Zufallszahl(1, 3)
                 Versuch = Versuch + 1
                 Select Case Art2
                     Case 1
-                        If SpielerDaten(SpielerNr).Geld >= 0 Then Grund1 = True
+                        If SpielerDaten(SpielerNr).Geld >= 0 Then Verfügbar = True
                     Case 2
                         For I = 1 To 31
-                            If Besitz(I).Besitzer = SpielerNr Then Grund1 = True
+                            If Besitz(I).Besitzer = SpielerNr Then Verfügbar = True
                         Next
                     Case 3
-                        If SpielerDaten(SpielerNr).Gutschein <> 0 Then Grund1 = True
+                        If SpielerDaten(SpielerNr).Gutschein <> 0 Then Verfügbar = True
                 End Select
-            Loop Until Grund1 = True Or Versuch = 255
+            Loop Until Verfügbar = True Or Versuch = 255
             If Versuch = 255 Then Exit Sub
         End If
         If Art1 = 1 And Art2 = 1 Then
@@ -149,18 +150,18 @@ Partial Public Class Hauptfenster
                     If Geld1 > SpielerDaten(Reihe).Geld Then Exit Sub
                 End If
                 If SpielerNr <= Spieler Then
-                    Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geld1 & " €" & vbCrLf & "Möchte: " & Geschäftsname(Grundstück2) & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
+                    Antwort = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geld1 & " €" & vbCrLf & "Möchte: " & Geschäftsname(Grundstück2) & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     ' And binds tighter than Or, so the computer accepts when (the offer reaches
                     ' the list price and it holds under 66 % of the group) or whenever its cash is
                     ' negative.
                     If Geld1 >= Grundstück2 * (100 + Inflation) And MonopolProzent(Grundstück2, SpielerNr) < 66 Or SpielerDaten(SpielerNr).Geld < 0 Then
-                        Grund0 = vbYes
+                        Antwort = vbYes
                     Else
-                        Grund0 = vbNo
+                        Antwort = vbNo
                     End If
                 End If
-                If Grund0 = vbYes Then
+                If Antwort = vbYes Then
                     If Reihe <= Spieler Then MsgBox(SpielerDaten(SpielerNr).Name & " geht auf den Handel ein.")
                     Besitz(Grundstück2).Besitzer = Reihe
                     SpielerDaten(Reihe).Geld -= Geld1
@@ -177,20 +178,20 @@ Partial Public Class Hauptfenster
 
                 Else
                     If Reihe <= Spieler Then
-                        MieterErsatz = ""
+                        Begründung = ""
                         If SpielerNr > Spieler Then
                             ' The ranges match MonopolProzent's possible values. 0 To 65 covers 0,
                             ' 33 and 50, 66 To 99 covers only 67, and 100 means the whole group.
                             Select Case MonopolProzent(Grundstück2, SpielerNr)
                                 Case 0 To 65
-                                    MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte mindestens " & Grundstück2 * (101 + Inflation) & " €."
+                                    Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte mindestens " & Grundstück2 * (101 + Inflation) & " €."
                                 Case 66 To 99
-                                    MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " sammelt auf ein Monopol."
+                                    Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " sammelt auf ein Monopol."
                                 Case 100
-                                    MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte sein Monopol nicht aufgeben."
+                                    Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte sein Monopol nicht aufgeben."
                             End Select
                         End If
-                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & MieterErsatz)
+                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & Begründung)
                     End If
                 End If
             End If
@@ -205,17 +206,17 @@ Partial Public Class Hauptfenster
                     If Geld1 > SpielerDaten(Reihe).Geld Then Exit Sub
                 End If
                 If SpielerNr <= Spieler Then
-                    Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geld1 & " €" & vbCrLf & "Möchte: Einkaufsgutschein" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
+                    Antwort = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geld1 & " €" & vbCrLf & "Möchte: Einkaufsgutschein" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     ' A computer seller gives up a voucher for at least 9.6 × (100 + Inflation),
                     ' which is 960 € at Inflation 0, or at any price while in debt.
                     If Geld1 >= 9.6 * (100 + Inflation) Or SpielerDaten(SpielerNr).Geld < 0 Then
-                        Grund0 = vbYes
+                        Antwort = vbYes
                     Else
-                        Grund0 = vbNo
+                        Antwort = vbNo
                     End If
                 End If
-                If Grund0 = vbYes Then
+                If Antwort = vbYes Then
                     If Reihe <= Spieler Then MsgBox(SpielerDaten(SpielerNr).Name & " geht auf den Handel ein.")
                     SpielerDaten(Reihe).Gutschein += 1
                     SpielerDaten(SpielerNr).Gutschein -= 1
@@ -229,11 +230,11 @@ Partial Public Class Hauptfenster
                     Diagramm(SpielerNr * 13).JEinkommen += Geld1
                 Else
                     If Reihe <= Spieler Then
-                        MieterErsatz = ""
+                        Begründung = ""
                         If SpielerNr > Spieler Then
-                            MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte mindestens " & 9.6 * (101 + Inflation) & " €."
+                            Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte mindestens " & 9.6 * (101 + Inflation) & " €."
                         End If
-                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & MieterErsatz)
+                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & Begründung)
                     End If
                 End If
             End If
@@ -250,7 +251,7 @@ Partial Public Class Hauptfenster
                     If MonopolProzent(Grundstück1, Reihe) >= 66 Then Exit Sub
                 End If
                 If SpielerNr <= Spieler Then
-                    Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: " & Geld2 & " €" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
+                    Antwort = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: " & Geld2 & " €" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     Wert = Grundstück1 * (100 + Inflation)
                     ' Completing or holding most of a group raises the computer's limit by the
@@ -260,12 +261,12 @@ Partial Public Class Hauptfenster
                     ' The computer buyer must both accept the price and have the cash. A negative
                     ' balance does not help here, unlike when it sells.
                     If Geld2 <= Wert And SpielerDaten(SpielerNr).Geld >= Geld2 Then
-                        Grund0 = vbYes
+                        Antwort = vbYes
                     Else
-                        Grund0 = vbNo
+                        Antwort = vbNo
                     End If
                 End If
-                If Grund0 = vbYes Then
+                If Antwort = vbYes Then
                     If Reihe <= Spieler Then MsgBox(SpielerDaten(SpielerNr).Name & " geht auf den Handel ein.")
                     Besitz(Grundstück1).Besitzer = SpielerNr
                     SpielerDaten(Reihe).Geld += Geld2
@@ -278,15 +279,15 @@ Partial Public Class Hauptfenster
                     Diagramm(SpielerNr * 13).JAusgaben += Geld2
                 Else
                     If Reihe <= Spieler Then
-                        MieterErsatz = ""
+                        Begründung = ""
                         If SpielerNr > Spieler Then
                             If Geld2 > Wert Then
-                                MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte maximal " & Wert & " € ausgeben."
+                                Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte maximal " & Wert & " € ausgeben."
                             Else
-                                If SpielerDaten(SpielerNr).Geld < Geld2 Then MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " hat nicht genug Geld."
+                                If SpielerDaten(SpielerNr).Geld < Geld2 Then Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " hat nicht genug Geld."
                             End If
                         End If
-                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & MieterErsatz)
+                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & Begründung)
                     End If
                 End If
             End If
@@ -305,19 +306,19 @@ Partial Public Class Hauptfenster
                 Geld1 = Grundstück1 * (100 + Inflation)
                 Geld2 = Grundstück2 * (100 + Inflation)
                 If SpielerNr <= Spieler Then
-                    Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: " & Geschäftsname(Grundstück2) & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
+                    Antwort = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: " & Geschäftsname(Grundstück2) & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     ' The value of the shop received gets the golden-ratio boost when it
                     ' strengthens a group the computer already dominates. It is then compared with
                     ' the list value of the shop it gives away.
                     If MonopolProzent(Grundstück1, SpielerNr) >= 66 Then Geld1 *= (Sqrt(5) + 1) / 2
                     If Geld1 >= Geld2 And MonopolProzent(Grundstück2, SpielerNr) < 66 Then
-                        Grund0 = vbYes
+                        Antwort = vbYes
                     Else
-                        Grund0 = vbNo
+                        Antwort = vbNo
                     End If
                 End If
-                If Grund0 = vbYes Then
+                If Antwort = vbYes Then
                     If Reihe <= Spieler Then MsgBox(SpielerDaten(SpielerNr).Name & " geht auf den Handel ein.")
                     ' A shop swap moves no money, so the balance sheet and chart stay untouched.
                     ' The same holds for shop ↔ voucher below.
@@ -325,19 +326,19 @@ Partial Public Class Hauptfenster
                     Besitz(Grundstück2).Besitzer = Reihe
                 Else
                     If Reihe <= Spieler Then
-                        MieterErsatz = ""
+                        Begründung = ""
                         If SpielerNr > Spieler Then
                             If Geld2 > Geld1 Then
-                                MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte ein Geschäft im Wert von maximal " & Geld1 & " € abgeben."
+                                Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte ein Geschäft im Wert von maximal " & Geld1 & " € abgeben."
                             Else
                                 If MonopolProzent(Grundstück2, SpielerNr) >= 66 And MonopolProzent(Grundstück2, SpielerNr) < 100 Then
-                                    MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " sammelt auf ein Monopol."
+                                    Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " sammelt auf ein Monopol."
                                 Else
-                                    If MonopolProzent(Grundstück2, SpielerNr) = 100 Then MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte sein Monopol nicht aufgeben."
+                                    If MonopolProzent(Grundstück2, SpielerNr) = 100 Then Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte sein Monopol nicht aufgeben."
                                 End If
                             End If
                         End If
-                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & MieterErsatz)
+                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & Begründung)
                     End If
                 End If
             End If
@@ -355,34 +356,34 @@ Partial Public Class Hauptfenster
                 ' and up (1000 ≥ 960) pass without the group boost.
                 Geld2 = 9.6 * (100 + Inflation)
                 If SpielerNr <= Spieler Then
-                    Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: Einkaufsgutschein" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
+                    Antwort = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: " & Geschäftsname(Grundstück1) & vbCrLf & "Möchte: Einkaufsgutschein" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     If MonopolProzent(Grundstück1, SpielerNr) >= 66 Then Geld1 *= (Sqrt(5) + 1) / 2
                     If Geld1 >= Geld2 Then
-                        Grund0 = vbYes
+                        Antwort = vbYes
                     Else
-                        Grund0 = vbNo
+                        Antwort = vbNo
                     End If
                 End If
-                If Grund0 = vbYes Then
+                If Antwort = vbYes Then
                     If Reihe <= Spieler Then MsgBox(SpielerDaten(SpielerNr).Name & " geht auf den Handel ein.")
                     SpielerDaten(Reihe).Gutschein += 1
                     SpielerDaten(SpielerNr).Gutschein -= 1
                     Besitz(Grundstück1).Besitzer = SpielerNr
                 Else
                     If Reihe <= Spieler Then
-                        MieterErsatz = ""
+                        Begründung = ""
                         If SpielerNr > Spieler Then
                             ' Up to Inflation 222, 9.6 × 322 = 3091 stays within 3100, the list
                             ' value of shop 31 at 100 per number. Above that, the message says no
                             ' shop reaches the price.
                             If 9.6 * (100 + Inflation) <= 3100 Then
-                                MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte ein Geschäft im Wert von mindestens " & 9.6 * (101 + Inflation) & " €."
+                                Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte ein Geschäft im Wert von mindestens " & 9.6 * (101 + Inflation) & " €."
                             Else
-                                MieterErsatz = MieterErsatz & vbCrLf & "Grund: Es gibt kein Geschäft, das mindestens " & 9.6 * (101 + Inflation) & " € wert ist."
+                                Begründung = Begründung & vbCrLf & "Grund: Es gibt kein Geschäft, das mindestens " & 9.6 * (101 + Inflation) & " € wert ist."
                             End If
                         End If
-                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & MieterErsatz)
+                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & Begründung)
                     End If
                 End If
             End If
@@ -395,17 +396,17 @@ Partial Public Class Hauptfenster
                     Geld2 = 9.6 * (100 + Inflation)
                 End If
                 If SpielerNr <= Spieler Then
-                    Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: Einkaufsgutschein" & vbCrLf & "Möchte: " & Geld2 & " €" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
+                    Antwort = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: Einkaufsgutschein" & vbCrLf & "Möchte: " & Geld2 & " €" & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     ' A computer buyer pays at most 1860 € for a voucher, regardless of Inflation,
                     ' and only with the cash for it.
                     If Geld2 <= 1860 And SpielerDaten(SpielerNr).Geld >= Geld2 Then
-                        Grund0 = vbYes
+                        Antwort = vbYes
                     Else
-                        Grund0 = vbNo
+                        Antwort = vbNo
                     End If
                 End If
-                If Grund0 = vbYes Then
+                If Antwort = vbYes Then
                     If Reihe <= Spieler Then MsgBox(SpielerDaten(SpielerNr).Name & " geht auf den Handel ein.")
                     SpielerDaten(Reihe).Gutschein -= 1
                     SpielerDaten(SpielerNr).Gutschein += 1
@@ -419,13 +420,13 @@ Partial Public Class Hauptfenster
                     Diagramm(SpielerNr * 13).JAusgaben += Geld2
                 Else
                     If Reihe <= Spieler Then
-                        MieterErsatz = ""
+                        Begründung = ""
                         If SpielerNr > Spieler Then
                             If Geld2 > 1860 Then
-                                MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte maximal 1860 € ausgeben."
+                                Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte maximal 1860 € ausgeben."
                             End If
                         End If
-                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & MieterErsatz)
+                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & Begründung)
                     End If
                 End If
             End If
@@ -438,36 +439,36 @@ Partial Public Class Hauptfenster
                     Loop Until Besitz(Grundstück2).Besitzer = SpielerNr
                 End If
                 If SpielerNr <= Spieler Then
-                    Grund0 = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: Einkaufsgutschein" & vbCrLf & "Möchte: " & Geschäftsname(Grundstück2) & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
+                    Antwort = MsgBox(SpielerDaten(Reihe).Name & " bietet " & SpielerDaten(SpielerNr).Name & " folgenden Handel an " & vbCrLf & "Bietet: Einkaufsgutschein" & vbCrLf & "Möchte: " & Geschäftsname(Grundstück2) & vbCrLf & "Gehen Sie auf diesen Vorschlag ein?", vbYesNo)
                 Else
                     ' Without inflation, only shops 1 to 18 (18 × 100 = 1800) are cheap enough to
                     ' swap for a voucher.
                     If Grundstück2 * 100 <= 1860 And MonopolProzent(Grundstück2, SpielerNr) < 66 Then
-                        Grund0 = vbYes
+                        Antwort = vbYes
                     Else
-                        Grund0 = vbNo
+                        Antwort = vbNo
                     End If
                 End If
-                If Grund0 = vbYes Then
+                If Antwort = vbYes Then
                     If Reihe <= Spieler Then MsgBox(SpielerDaten(SpielerNr).Name & " geht auf den Handel ein.")
                     SpielerDaten(Reihe).Gutschein -= 1
                     SpielerDaten(SpielerNr).Gutschein += 1
                     Besitz(Grundstück2).Besitzer = Reihe
                 Else
                     If Reihe <= Spieler Then
-                        MieterErsatz = ""
+                        Begründung = ""
                         If SpielerNr > Spieler Then
                             If Grundstück2 * 100 > 1860 Then
-                                MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte ein Geschäft im Wert von maximal 1860 € abgeben."
+                                Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte ein Geschäft im Wert von maximal 1860 € abgeben."
                             Else
                                 If MonopolProzent(Grundstück2, SpielerNr) >= 66 And MonopolProzent(Grundstück2, SpielerNr) < 100 Then
-                                    MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " sammelt auf ein Monopol."
+                                    Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " sammelt auf ein Monopol."
                                 Else
-                                    If MonopolProzent(Grundstück2, SpielerNr) = 100 Then MieterErsatz = MieterErsatz & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte sein Monopol nicht aufgeben."
+                                    If MonopolProzent(Grundstück2, SpielerNr) = 100 Then Begründung = Begründung & vbCrLf & "Grund: " & SpielerDaten(SpielerNr).Name & " möchte sein Monopol nicht aufgeben."
                                 End If
                             End If
                         End If
-                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & MieterErsatz)
+                        MsgBox(SpielerDaten(SpielerNr).Name & " lehnt den Handel ab." & Begründung)
                     End If
                 End If
             End If
@@ -492,44 +493,44 @@ Partial Public Class Hauptfenster
     ''' × 100 / 3 = 66.67 becomes 67. Any FeldNr outside 1 to 31 returns 0.
     ''' </summary>
     Function MonopolProzent(FeldNr As Integer, SpielerNr As Integer) As Integer
-        Dim Mieter = 0
+        Dim Anzahl = 0
         Select Case FeldNr
             Case 1, 2 : For I = 1 To 2
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 50
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 50
             Case 3, 4, 5 : For I = 3 To 5
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 100 / 3
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 100 / 3
             Case 6, 7, 8 : For I = 6 To 8
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 100 / 3
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 100 / 3
             Case 9, 10 : For I = 9 To 10
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 50
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 50
             Case 11, 12, 13 : For I = 11 To 13
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 100 / 3
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 100 / 3
             Case 14, 15 : For I = 14 To 15
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 50
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 50
             Case 16, 17, 18 : For I = 16 To 18
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 100 / 3
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 100 / 3
             Case 19, 20 : For I = 19 To 20
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 50
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 50
             Case 21, 22, 23 : For I = 21 To 23
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 100 / 3
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 100 / 3
             Case 24, 25 : For I = 24 To 25
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 50
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 50
             Case 26, 27, 28 : For I = 26 To 28
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 100 / 3
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 100 / 3
             Case 29, 30, 31 : For I = 29 To 31
-                    If Besitz(I).Besitzer = SpielerNr Then Mieter += 1
-                Next : MonopolProzent = Mieter * 100 / 3
+                    If Besitz(I).Besitzer = SpielerNr Then Anzahl += 1
+                Next : MonopolProzent = Anzahl * 100 / 3
         End Select
     End Function
 End Class
