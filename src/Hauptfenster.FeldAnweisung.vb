@@ -43,9 +43,9 @@ Partial Public Class Hauptfenster
                           "x so hoch."
                     GeschäftDialog.Label8.Text = Ein
                     GeschäftDialog.Label10.Text = SpielerDaten(Reihe).Feld * 10 & " €"
-                    Dim Hin1 As Integer
-                    Hin1 = Besitz(SpielerDaten(Reihe).Feld).Besitzer
-                    Select Case Hin1
+                    Dim Besitzer As Integer
+                    Besitzer = Besitz(SpielerDaten(Reihe).Feld).Besitzer
+                    Select Case Besitzer
                         Case 0  ' kein Besitzer
                             GeschäftDialog.Label11.Text = "Möchten Sie dieses Geschäft von der Bank kaufen?"
                             GeschäftDialog.Text = "Ankunft auf ein leerstehendes Geschäft"
@@ -215,9 +215,9 @@ Partial Public Class Hauptfenster
                             Exit Sub
                         End If
                     Else
-                        Dim Pic As Integer = Now.Second
+                        Dim Sekunde As Integer = Now.Second
                         If Mid(EAktion, 1, 2) = "JE" Then
-                            If Pic Mod 2 = 0 Then
+                            If Sekunde Mod 2 = 0 Then
                                 ' An automated player declines a JE card when the current second
                                 ' is even, about half the time, and draws again the same way.
                                 FeldAnweisung()
@@ -338,12 +338,12 @@ Partial Public Class Hauptfenster
                                 ' Gewähltes Geschäft kann irgendeinem Spieler entnommen werden, welcher Folgend ermittelt wird
                                 Geschäft = 0
                                 If GeschäftWahl.DialogResult = DialogResult.OK Then
-                                    Dim Hin As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
+                                    Dim Leerzeichen As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
                                     ' The list item reads "#<field> - <name>", and the digits
                                     ' between "#" and the first space are the field. Example: "#12
                                     ' - ..." has its space at 4, so Mid(..., 2, 2) gives 12.
                                     ' Cancelling leaves Geschäft at 0, and the card does nothing.
-                                    If Hin <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Hin - 2))
+                                    If Leerzeichen <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Leerzeichen - 2))
                                 End If
                             Else
                                 Dim Versuch As Integer = 0
@@ -482,7 +482,7 @@ Partial Public Class Hauptfenster
                             Timer3.Enabled = True
                             Exit Sub
                         Case "FT"   ' Tausch des Standortes eines aktiven Mitspielers mit dem Spieler
-                            Dim Extrafelder As Integer = 0, Extrafelder2 As Integer = 0
+                            Dim Platz1 As Integer = 0, Platz2 As Integer = 0
                             If Reihe <= Spieler Then
                                 TauschDialog.ListBox1.Items.Clear()
                                 TauschDialog.ListBox2.Items.Clear()
@@ -500,22 +500,22 @@ Partial Public Class Hauptfenster
                                     ' numbers must be one digit. If the dialog ends without both
                                     ' choices, both indexes stay 0 and entry 0 is swapped with
                                     ' itself.
-                                    Extrafelder = Val(Mid(TauschDialog.ListBox1.SelectedItem, 2, 1))
-                                    Extrafelder2 = Val(Mid(TauschDialog.ListBox2.SelectedItem, 2, 1))
+                                    Platz1 = Val(Mid(TauschDialog.ListBox1.SelectedItem, 2, 1))
+                                    Platz2 = Val(Mid(TauschDialog.ListBox2.SelectedItem, 2, 1))
                                 End If
                             Else
                                 ' This needs at least two active players; with only one, the
                                 ' second loop never ends.
                                 Do
-                                    Extrafelder = Allgemein.Zufallszahl(1, (Spieler + Gegner))
-                                Loop While (SpielerDaten(Extrafelder).Ausgeschieden = True)
+                                    Platz1 = Allgemein.Zufallszahl(1, (Spieler + Gegner))
+                                Loop While (SpielerDaten(Platz1).Ausgeschieden = True)
                                 Do
-                                    Extrafelder2 = Allgemein.Zufallszahl(1, (Spieler + Gegner))
-                                Loop Until (SpielerDaten(Extrafelder2).Ausgeschieden = False) And (Extrafelder <> Extrafelder2)
+                                    Platz2 = Allgemein.Zufallszahl(1, (Spieler + Gegner))
+                                Loop Until (SpielerDaten(Platz2).Ausgeschieden = False) And (Platz1 <> Platz2)
                             End If
-                            Dim Tauschtemp As Integer = SpielerDaten(Extrafelder).Feld
-                            SpielerDaten(Extrafelder).Feld = SpielerDaten(Extrafelder2).Feld
-                            SpielerDaten(Extrafelder2).Feld = Tauschtemp
+                            Dim Tauschtemp As Integer = SpielerDaten(Platz1).Feld
+                            SpielerDaten(Platz1).Feld = SpielerDaten(Platz2).Feld
+                            SpielerDaten(Platz2).Feld = Tauschtemp
                             ' Only the display is refreshed; the turn then ends through the check
                             ' below, as with other cards.
                             FigurenAnzeigen()
@@ -569,8 +569,8 @@ Partial Public Class Hauptfenster
                                 ' Gewähltes Geschäft kann nur dem Spieler zugeschrieben werden
                                 Geschäft = 0
                                 If GeschäftWahl.DialogResult = DialogResult.OK Then
-                                    Dim Hin As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
-                                    If Hin <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Hin - 2))
+                                    Dim Leerzeichen As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
+                                    If Leerzeichen <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Leerzeichen - 2))
                                 End If
                             Else
                                 Dim x As Date
@@ -609,8 +609,8 @@ Partial Public Class Hauptfenster
                                 ' Gewähltes Geschäft kann nur dem Spieler zugeschrieben werden
                                 Geschäft = 0
                                 If GeschäftWahl.DialogResult = DialogResult.OK Then
-                                    Dim Hin As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
-                                    If Hin <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Hin - 2))
+                                    Dim Leerzeichen As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
+                                    If Leerzeichen <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Leerzeichen - 2))
                                 End If
                             Else
                                 Dim Versuch As Integer = 0
@@ -644,8 +644,8 @@ Partial Public Class Hauptfenster
                                 ' Gewähltes Geschäft kann nur dem Spieler zugeschrieben werden
                                 Geschäft = 0
                                 If GeschäftWahl.DialogResult = DialogResult.OK Then
-                                    Dim Hin As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
-                                    If Hin <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Hin - 2))
+                                    Dim Leerzeichen As Integer = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
+                                    If Leerzeichen <> 0 Then Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Leerzeichen - 2))
                                 End If
                             Else
                                 Dim Versuch As Integer = 0
