@@ -2,9 +2,9 @@ Partial Public Class Hauptfenster
     Inherits System.Windows.Forms.Form
 
     Public Sub Verkaufen()
-        Dim GKauf As Integer
-        Dim Zaehler As Integer
-        Dim iV As Integer
+        Dim Geschäft As Integer
+        Dim Leerzeichen As Integer
+        Dim Versuch As Integer
         ' Players 1 to Spieler are human and pick in the dialog. Higher numbers are computer
         ' players.
         If Reihe <= Spieler Then
@@ -16,42 +16,42 @@ Partial Public Class Hauptfenster
             Next i
             GeschäftWahl.Label1.Text = "Welches Geschäft soll verkauft werden?"
             GeschäftWahl.ShowDialog()
-            GKauf = 0
+            Geschäft = 0
             If GeschäftWahl.DialogResult = DialogResult.OK Then
-                Zaehler = InStr(CStr(GeschäftWahl.ListBox1.SelectedItem), " ")
-                If Zaehler <> 0 Then
+                Leerzeichen = InStr(CStr(GeschäftWahl.ListBox1.SelectedItem), " ")
+                If Leerzeichen <> 0 Then
                     ' Items are built as "#<number> - <name>", so the number runs from the second
                     ' character to just before the first space; for "#12 - X" the space is at 4
                     ' and Mid(s, 2, 2) gives "12".
-                    GKauf = Val(Mid(CStr(GeschäftWahl.ListBox1.SelectedItem), 2, Zaehler - 2))
+                    Geschäft = Val(Mid(CStr(GeschäftWahl.ListBox1.SelectedItem), 2, Leerzeichen - 2))
                 End If
             End If
         Else
             ' A computer player sells only when its money is zero or below and Warnung is set;
             ' otherwise nothing changes.
             If SpielerDaten(Reihe).Geld > 0 Or SpielerDaten(Reihe).Warnung = False Then Exit Sub
-            iV = 0
+            Versuch = 0
             ' The random search gives up after 255 draws, so a player with no shop, or with few
             ' shops and bad luck, sells nothing.
             Do
-                GKauf = Zufallszahl(1, 31)
-                iV += 1
-            Loop Until Besitz(GKauf).Besitzer = Reihe Or iV = 255
-            If iV = 255 Then GKauf = 0
+                Geschäft = Zufallszahl(1, 31)
+                Versuch += 1
+            Loop Until Besitz(Geschäft).Besitzer = Reihe Or Versuch = 255
+            If Versuch = 255 Then Geschäft = 0
         End If
-        ' GKauf is 0 when nothing was chosen or found, and any other number counts as True.
-        If GKauf Then
-            Besitz(GKauf).Besitzer = 0
+        ' Geschäft is 0 when nothing was chosen or found, and any other number counts as True.
+        If Geschäft Then
+            Besitz(Geschäft).Besitzer = 0
             ' The bank pays half the shop's value, its number times 50; shop 12 brings 600.
-            SpielerDaten(Reihe).Geld = SpielerDaten(Reihe).Geld + GKauf * 50
+            SpielerDaten(Reihe).Geld = SpielerDaten(Reihe).Geld + Geschäft * 50
             ' Reihe * 3 is the last of the player's three report slots, (Reihe - 1) * 3 + 1 to
             ' Reihe * 3. GKauf is shown negated in the report, so subtracting here makes a sale
             ' appear as a positive amount.
-            Billianz(Reihe * 3).GKauf -= GKauf * 50
+            Billianz(Reihe * 3).GKauf -= Geschäft * 50
             ' Reihe * 13 is the last of the player's 13 chart slots, the same slot that
             ' Button4_Click fills with the current total value.
-            Diagramm(Reihe * 13).MEinkommen += GKauf * 50
-            Diagramm(Reihe * 13).JEinkommen += GKauf * 50
+            Diagramm(Reihe * 13).MEinkommen += Geschäft * 50
+            Diagramm(Reihe * 13).JEinkommen += Geschäft * 50
         End If
         SpielerdatenAnzeigen()
     End Sub
@@ -292,11 +292,11 @@ Partial Public Class Hauptfenster
         Return Wert
     End Function
     Private Sub Timer6_Tick(sender As Object, e As EventArgs)
-        Static b As Integer
-        b += 1
+        Static Takt As Integer
+        Takt += 1
         ' Each 60 ticks shows the next ticker text in the order 2, 3, 4, 1. At 240 the counter
         ' goes back to 0, so Ticker(0) is never shown here.
-        Select Case b
+        Select Case Takt
             Case 60
                 NeuerMonat = Ticker(2)
                 Timer1.Enabled = True
@@ -307,7 +307,7 @@ Partial Public Class Hauptfenster
                 NeuerMonat = Ticker(4)
                 Timer1.Enabled = True
             Case 240
-                b = 0
+                Takt = 0
                 NeuerMonat = Ticker(1)
                 Timer1.Enabled = True
         End Select
