@@ -218,9 +218,7 @@ Partial Public Class Hauptfenster
     End Sub
     Private Sub Button4_Click(sender As Object, e As EventArgs)
         Dim Geld As Integer
-        Dim SpielerZahl As Integer
-        SpielerZahl = Spieler + Gegner
-        For i As Integer = 1 To SpielerZahl
+        For i As Integer = 1 To Spieler + Gegner
             Geld = 0
             For j As Integer = 1 To 31
                 ' Shops are valued at their number times 100, the same rule as SpielerWert, so

@@ -6,7 +6,7 @@ Partial Public Class Hauptfenster
 
 #Region "Funktionen"
     Public Sub SpielstandSpeichern()
-        Dim LetzterSpielstand, I, J, Spielerzahl As Integer
+        Dim LetzterSpielstand, I, J As Integer
         Dim KZeit As String
         ini.Pfad = My.Application.Info.DirectoryPath & "\data\SaveGame.ini"
         ' A slot number of 0 means the game has no slot yet, so a new one is taken from "Max". If
@@ -18,8 +18,7 @@ Partial Public Class Hauptfenster
             ini.WertSchreiben("Spielstände", "Max", CStr(LetzterSpielstand))
             SpielstandNummer = LetzterSpielstand
         End If
-        Spielerzahl = Spieler + Gegner
-        For I = 1 To Spielerzahl
+        For I = 1 To Spieler + Gegner
             ini.WertSchreiben("Spiel" & SpielstandNummer, "Ausgeschieden" & I, SpielerDaten(I).Ausgeschieden.ToString)
             ini.WertSchreiben("Spiel" & SpielstandNummer, "Feld" & I, CStr(SpielerDaten(I).Feld))
             ini.WertSchreiben("Spiel" & SpielstandNummer, "Datum" & I, SpielerDaten(I).GDatum)
@@ -134,7 +133,7 @@ Partial Public Class Hauptfenster
 
     Public Sub SpielstandLaden()
         Dim KZeit As String
-        Dim II, I, J, Spielerzahl As Integer
+        Dim II, I, J As Integer
         ini.Pfad = My.Application.Info.DirectoryPath & "\data\SaveGame.ini"
         ' The date was written with CStr and is read with CDate, both using the current culture. A
         ' missing key makes CDate("") fail before anything else is loaded.
@@ -147,8 +146,7 @@ Partial Public Class Hauptfenster
         Jackpot = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Jackpot", "", 1024)))
         Inflation = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Inflation", "", 1024)))
         SpielZeit = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Spielzeit", "", 1024)))
-        Spielerzahl = Spieler + Gegner
-        For I = 1 To Spielerzahl
+        For I = 1 To Spieler + Gegner
             KZeit = ini.WertLesen("Spiel" & SpielstandNummer, "Ausgeschieden" & I, "", 1024)
             ' ToString on a Boolean writes "True" or "False". Any other text, including a missing
             ' key, loads as False.
