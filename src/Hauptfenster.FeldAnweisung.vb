@@ -542,8 +542,8 @@ Partial Public Class Hauptfenster
                         Case "SO"   ' Zeitweiliger Sonntagsverkauf
                             ' Month and year are cut from fixed positions, so SpielDatum must
                             ' convert to a "dd.MM.yyyy" string.
-                            Dim Monat As Integer = Val(Mid(CType(SpielDatum, String), 4, 2))
-                            Dim Jahr As Integer = Val(Mid(CType(SpielDatum, String), 7, 4))
+                            Dim Monat As Integer = Val(Mid(SpielDatum, 4, 2))
+                            Dim Jahr As Integer = Val(Mid(SpielDatum, 7, 4))
                             Dim Geschäft As Integer = 0
                             If Reihe <= Spieler Then
                                 GeschäftWahl.ListBox1.Items.Clear()
@@ -591,8 +591,8 @@ Partial Public Class Hauptfenster
                                 Besitz(Geschäft).Status = 0
                             End If
                         Case "BF"   ' Schließung eines eigenen Geschäftes
-                            Dim Monat As Integer = Val(Mid(CType(SpielDatum, String), 4, 2))
-                            Dim Jahr As Integer = Val(Mid(CType(SpielDatum, String), 7, 4))
+                            Dim Monat As Integer = Val(Mid(SpielDatum, 4, 2))
+                            Dim Jahr As Integer = Val(Mid(SpielDatum, 7, 4))
                             Dim Geschäft As Integer = 0
                             If Reihe <= Spieler Then
                                 GeschäftWahl.ListBox1.Items.Clear()
@@ -629,8 +629,8 @@ Partial Public Class Hauptfenster
                                 Besitz(Geschäft).Status = 2
                             End If
                         Case "IV"   ' Schließung eines eigenen Geschäftes
-                            Dim Monat As Integer = Val(Mid(CType(SpielDatum, String), 4, 2))
-                            Dim Jahr As Integer = Val(Mid(CType(SpielDatum, String), 7, 4))
+                            Dim Monat As Integer = Val(Mid(SpielDatum, 4, 2))
+                            Dim Jahr As Integer = Val(Mid(SpielDatum, 7, 4))
                             Dim Geschäft As Integer = 0
                             If Reihe <= Spieler Then
                                 GeschäftWahl.ListBox1.Items.Clear()
@@ -682,8 +682,8 @@ Partial Public Class Hauptfenster
             End Select
             ' Überprüfung ob Standort Feiertag oder Tag der Arbeit ist
             ' (Standort überschreibt Monatsende)
-            Dim AktMonat As Integer = Val(Mid(CType(SpielDatum, String), 4, 2))
-            Dim AktJahr As Integer = Val(Mid(CType(SpielDatum, String), 7, 4))
+            Dim AktMonat As Integer = Val(Mid(SpielDatum, 4, 2))
+            Dim AktJahr As Integer = Val(Mid(SpielDatum, 7, 4))
             ' Date checks run for every field type, but only when the field is a real day of the
             ' current month. Example: in a 30-day month, field 31 gets no date bonus.
             If SpielerDaten(Reihe).Feld > 0 And SpielerDaten(Reihe).Feld <= Kalfunk.TageImMonat(AktMonat, AktJahr) Then

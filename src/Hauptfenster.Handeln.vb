@@ -51,7 +51,7 @@ Partial Public Class Hauptfenster
                 End If
             Next
             HandelDialog.ShowDialog()
-            SpielerNr = Val(Mid(CType(HandelDialog.DomainUpDown1.SelectedItem, String), 2, 1))
+            SpielerNr = Val(Mid(HandelDialog.DomainUpDown1.SelectedItem, 2, 1))
             If HandelDialog.RadioButton1.Checked = True Then
                 Art1 = 1
                 Geld1 = HandelDialog.NumericUpDown1.Value
@@ -61,9 +61,9 @@ Partial Public Class Hauptfenster
                 ' Items are expected as one leading character, then the shop number, then a space.
                 ' For "#12 …" the space is at 4, so Mid reads 2 characters, "12". With no space or
                 ' no selection, the shop number stays 0 and the branches below exit.
-                Leerzeichen = InStr(CStr(HandelDialog.ListBox1.SelectedItem), " ")
+                Leerzeichen = InStr(HandelDialog.ListBox1.SelectedItem, " ")
                 If Leerzeichen <> 0 Then
-                    Grundstück1 = Val(Mid(CStr(HandelDialog.ListBox1.SelectedItem), 2, Leerzeichen - 2))
+                    Grundstück1 = Val(Mid(HandelDialog.ListBox1.SelectedItem, 2, Leerzeichen - 2))
                 End If
             End If
             If HandelDialog.RadioButton3.Checked = True Then
@@ -75,9 +75,9 @@ Partial Public Class Hauptfenster
             End If
             If HandelDialog.RadioButton5.Checked = True Then
                 Art2 = 2
-                Leerzeichen = InStr(CStr(HandelDialog.ListBox2.SelectedItem), " ")
+                Leerzeichen = InStr(HandelDialog.ListBox2.SelectedItem, " ")
                 If Leerzeichen <> 0 Then
-                    Grundstück2 = Val(Mid(CStr(HandelDialog.ListBox2.SelectedItem), 2, Leerzeichen - 2))
+                    Grundstück2 = Val(Mid(HandelDialog.ListBox2.SelectedItem, 2, Leerzeichen - 2))
                 End If
             End If
             If HandelDialog.RadioButton4.Checked = True Then

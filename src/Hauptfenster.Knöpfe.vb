@@ -18,12 +18,12 @@ Partial Public Class Hauptfenster
             GeschäftWahl.ShowDialog()
             Geschäft = 0
             If GeschäftWahl.DialogResult = DialogResult.OK Then
-                Leerzeichen = InStr(CStr(GeschäftWahl.ListBox1.SelectedItem), " ")
+                Leerzeichen = InStr(GeschäftWahl.ListBox1.SelectedItem, " ")
                 If Leerzeichen <> 0 Then
                     ' Items are built as "#<number> - <name>", so the number runs from the second
                     ' character to just before the first space; for "#12 - X" the space is at 4
                     ' and Mid(s, 2, 2) gives "12".
-                    Geschäft = Val(Mid(CStr(GeschäftWahl.ListBox1.SelectedItem), 2, Leerzeichen - 2))
+                    Geschäft = Val(Mid(GeschäftWahl.ListBox1.SelectedItem, 2, Leerzeichen - 2))
                 End If
             End If
         Else

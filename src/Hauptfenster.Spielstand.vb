@@ -12,7 +12,7 @@ Partial Public Class Hauptfenster
         ' A slot number of 0 means the game has no slot yet, so a new one is taken from "Max". If
         ' "Max" is missing, Val("") gives 0 and the first slot is 1.
         If SpielstandNummer = 0 Then
-            LetzterSpielstand = CInt(Val(ini.WertLesen("Spielstände", "Max", "", 1024)) + 1)
+            LetzterSpielstand = Val(ini.WertLesen("Spielstände", "Max", "", 1024)) + 1
             ' "Max" is written back at once, so the slot stays reserved even if a later write
             ' fails.
             ini.WertSchreiben("Spielstände", "Max", CStr(LetzterSpielstand))
@@ -140,12 +140,12 @@ Partial Public Class Hauptfenster
         SpielDatum = CDate(ini.WertLesen("Spiel" & SpielstandNummer, "Spieldatum", "", 1024))
         ' Gegner and Spieler must be read before the loop because they fix how many player blocks
         ' follow.
-        Gegner = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Gegner", "", 1024)))
-        Spieler = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Spieler", "", 1024)))
-        Reihe = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Reihe", "", 1024)))
-        Jackpot = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Jackpot", "", 1024)))
-        Inflation = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Inflation", "", 1024)))
-        SpielZeit = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Spielzeit", "", 1024)))
+        Gegner = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Gegner", "", 1024))
+        Spieler = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Spieler", "", 1024))
+        Reihe = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Reihe", "", 1024))
+        Jackpot = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Jackpot", "", 1024))
+        Inflation = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Inflation", "", 1024))
+        SpielZeit = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Spielzeit", "", 1024))
         For I = 1 To Spieler + Gegner
             KZeit = ini.WertLesen("Spiel" & SpielstandNummer, "Ausgeschieden" & I, "", 1024)
             ' ToString on a Boolean writes "True" or "False". Any other text, including a missing
@@ -155,10 +155,10 @@ Partial Public Class Hauptfenster
             Else
                 SpielerDaten(I).Ausgeschieden = False
             End If
-            SpielerDaten(I).Feld = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Feld" & I, "", 1024)))
+            SpielerDaten(I).Feld = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Feld" & I, "", 1024))
             SpielerDaten(I).GDatum = ini.WertLesen("Spiel" & SpielstandNummer, "Datum" & I, "", 1024)
-            SpielerDaten(I).Geld = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Geld" & I, "", 1024)))
-            SpielerDaten(I).Gutschein = CInt(Val(ini.WertLesen("Spiel" & SpielstandNummer, "Gutschein" & I, "", 1024)))
+            SpielerDaten(I).Geld = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Geld" & I, "", 1024))
+            SpielerDaten(I).Gutschein = Val(ini.WertLesen("Spiel" & SpielstandNummer, "Gutschein" & I, "", 1024))
             SpielerDaten(I).Name = ini.WertLesen("Spiel" & SpielstandNummer, "Name" & I, "", 1024)
             KZeit = ini.WertLesen("Spiel" & SpielstandNummer, "Neigung" & I, "", 1024)
             ' CStr writes Neigung with the current culture's decimal separator, such as "0,5", but
@@ -167,7 +167,7 @@ Partial Public Class Hauptfenster
             If J <> 0 Then
                 Mid(KZeit, J, 1) = "."
             End If
-            SpielerDaten(I).Neigung = CSng(Val(KZeit))
+            SpielerDaten(I).Neigung = Val(KZeit)
             KZeit = ini.WertLesen("Spiel" & SpielstandNummer, "Warnung" & I, "", 1024)
             If KZeit = "True" Then
                 SpielerDaten(I).Warnung = True
