@@ -202,7 +202,7 @@ Partial Public Class Hauptfenster
                     ' Geld1 is Integer, so at Inflation 0 this offers 34 €. A computer seller asks
                     ' 9.6 × 100 = 960 €, so from a computer this buy succeeds only while the
                     ' seller's cash is negative.
-                    Geld1 = 0.34285714285714286 * (100 + Inflation) ' <<------------------------------------ Preisberechnung
+                    Geld1 = 0.34285714285714286 * (100 + Inflation)
                     If Geld1 > SpielerDaten(Reihe).Geld Then Exit Sub
                 End If
                 If SpielerNr <= Spieler Then

@@ -319,7 +319,6 @@ Partial Public Class Hauptfenster
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs)
-        '' Das ist nur ein Dummy
         Handeln()
     End Sub
 
