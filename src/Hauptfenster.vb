@@ -212,13 +212,13 @@ Partial Public Class Hauptfenster
     End Sub
 
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs)
-        Dim z As Single
+        Dim Winkel As Single
         Gewürfelt = Zufallszahl(1, 6)
         WurfSchritt = WurfSchritt + 10
         PictureBox1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/würfel/" & Gewürfelt & ".jpg")
-        z = WurfRichtung / 180 * PI
-        PictureBox1.Left = WurfSchritt * Cos(z) - PictureBox1.Width / 2 + 367
-        PictureBox1.Top = WurfSchritt * Sin(z) - PictureBox1.Height / 2 + 367
+        Winkel = WurfRichtung / 180 * PI
+        PictureBox1.Left = WurfSchritt * Cos(Winkel) - PictureBox1.Width / 2 + 367
+        PictureBox1.Top = WurfSchritt * Sin(Winkel) - PictureBox1.Height / 2 + 367
         ' The die moves 10 px outward per tick and stops after 28 ticks at 280 px. The face shown
         ' on the last tick is the roll.
         If WurfSchritt >= 272 Then
@@ -322,12 +322,11 @@ Partial Public Class Hauptfenster
     End Sub
 
     Private Sub Hauptfenster_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
-        Dim Stift1 As New Pen(Color.Black, 4)
-        Dim Stift2 As New Pen(Color.Black, 2)
-        Dim Stift3 As New Pen(Color.Red, 1)
+        Dim Stundenzeiger As New Pen(Color.Black, 4)
+        Dim Minutenzeiger As New Pen(Color.Black, 2)
 
-        Dim Stift4 As New Pen(Color.Blue, 4)
-        Dim Stift5 As New Pen(Color.Blue, 2)
+        Dim Jahreszeiger As New Pen(Color.Blue, 4)
+        Dim Monatszeiger As New Pen(Color.Blue, 2)
 
         Dim Tag As Integer = Now.Day, Monat As Integer = Now.Month
         Dim Std As Integer = Now.Hour, Min As Integer = Now.Minute
@@ -358,28 +357,28 @@ Partial Public Class Hauptfenster
         Winkel = Winkel / 180 * PI
         X = 367 + 181 * Cos(Winkel)
         Y = 367 + 181 * Sin(Winkel)
-        e.Graphics.DrawLine(Stift1, 367, 367, X, Y)
+        e.Graphics.DrawLine(Stundenzeiger, 367, 367, X, Y)
         ' The minute hand moves 6 degrees per minute.
         Winkel = 6 * Min - 90
         Winkel = Winkel / 180 * PI
         X = 367 + 272 * Cos(Winkel)
         Y = 367 + 272 * Sin(Winkel)
-        e.Graphics.DrawLine(Stift2, 367, 367, X, Y)
+        e.Graphics.DrawLine(Minutenzeiger, 367, 367, X, Y)
 
         ' The year hand makes one turn per year and advances each hour.
         Winkel = (360 / (TageJahr * 24)) * ((YTag - 1) * 24 + Std) - 90
         Winkel = Winkel / 180 * PI
         X = 367 + 181 * Cos(Winkel)
         Y = 367 + 181 * Sin(Winkel)
-        e.Graphics.DrawLine(Stift4, 367, 367, X, Y)
+        e.Graphics.DrawLine(Jahreszeiger, 367, 367, X, Y)
         ' The month hand makes one turn per month. For example, day 16, hour 0 of a 30-day month
         ' gives 360/720*360 = 180 degrees.
         Winkel = (360 / (TageMonat * 24)) * ((Tag - 1) * 24 + Std) - 90
         Winkel = Winkel / 180 * PI
         X = 367 + 272 * Cos(Winkel)
         Y = 367 + 272 * Sin(Winkel)
-        e.Graphics.DrawLine(Stift5, 367, 367, X, Y)
-        Stift1.Dispose() : Stift2.Dispose() : Stift3.Dispose() : Stift4.Dispose() : Stift5.Dispose()
+        e.Graphics.DrawLine(Monatszeiger, 367, 367, X, Y)
+        Stundenzeiger.Dispose() : Minutenzeiger.Dispose() : Jahreszeiger.Dispose() : Monatszeiger.Dispose()
 
     End Sub
 
